@@ -23,6 +23,9 @@ Module HaspChk
     Private Const RetValue3 As Integer = 51736                                  'データセットコード
     Private Const RetValue4 As Integer = 4100                                   'データセットコード
     Public NetMode As Integer
+    Public SP_MODE As Integer                                                   'ハスプキーのモード
+    Public key_tbl(35) As String                                                'シリアルＩＤキーの文字対比表
+    Public Srial_No As String                                                   'シリアルＩＤ
 
     '***************************************************************************************************
     '*  機能        : ネットワークモードの取得

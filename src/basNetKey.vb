@@ -7,6 +7,7 @@ Option Explicit On
 ''' </summary>
 Module basNetKey
     Public g_Avoid As Boolean
+    Public g_WebLicense As New AECLicense2.WebLicense
     ''' <summary>
     ''' Sets the flag field to ON and keeps the other fields. The result is always -1. If the line
     ''' unprotects to an empty string, the file is deleted.
