@@ -113,19 +113,16 @@ Public MustInherit Class GRID_BASE
         MyBase.OnCellBeginEdit(e)
     End Sub
 
+    ''' <summary>A typed number is shown in its column's format before the form's handler runs.</summary>
     Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
         Editing = False
-        MyBase.OnCellEndEdit(e)
-    End Sub
-
-    Protected Overrides Sub OnCellParsing(ByVal e As DataGridViewCellParsingEventArgs)
-        If KetaMoji.ContainsKey(e.ColumnIndex) AndAlso IsNumeric(e.Value) Then
-            Dim v As Double = Val(e.Value)
+        Dim c As DataGridViewCell = Rows(e.RowIndex).Cells(e.ColumnIndex)
+        If KetaMoji.ContainsKey(e.ColumnIndex) AndAlso IsNumeric(c.Value) Then
+            Dim v As Double = Val(c.Value)
             If Not KetaMoji(e.ColumnIndex).Value Then v = Math.Abs(v)
-            e.Value = Format(v, KetaMoji(e.ColumnIndex).Key)
-            e.ParsingApplied = True
+            c.Value = Format(v, KetaMoji(e.ColumnIndex).Key)
         End If
-        MyBase.OnCellParsing(e)
+        MyBase.OnCellEndEdit(e)
     End Sub
 
     ''' <summary>

@@ -3,6 +3,37 @@
 ''' a command opens (message boxes and dialogs wait for a click, also in a test).
 ''' </summary>
 Public Module Ui
+    Private UiControl As Control
+
+    ''' <summary>
+    ''' Runs act on the one thread that holds the program's windows and their message loop, as the
+    ''' program itself runs; an exception comes back to the test.
+    ''' </summary>
+    Public Sub OnUi(ByVal act As Action)
+        If UiControl Is Nothing Then
+            Dim ready As New Threading.ManualResetEvent(False)
+            Dim t As New Threading.Thread(Sub()
+                                              UiControl = New Control()
+                                              Dim h As IntPtr = UiControl.Handle
+                                              ready.Set()
+                                              Application.Run()
+                                          End Sub)
+            t.SetApartmentState(Threading.ApartmentState.STA)
+            t.IsBackground = True
+            t.Start()
+            ready.WaitOne()
+        End If
+        Dim err As Exception = Nothing
+        UiControl.Invoke(Sub()
+                             Try
+                                 act()
+                             Catch ex As Exception
+                                 err = ex
+                             End Try
+                         End Sub)
+        If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
+    End Sub
+
     ''' <summary>The main window, the default instance that the dialogs paint into, shown.</summary>
     Public Function MainForm() As Form1
         Dim f As Form1 = Global.WindowsApplication1.My.MyProject.Forms.Form1
@@ -13,6 +44,7 @@ Public Module Ui
 
     ''' <summary>The main window made again, as at a new start of the program.</summary>
     Public Function NewMainForm() As Form1
+        NewSection()
         Global.WindowsApplication1.My.MyProject.Forms.Form1 = Nothing
         Return MainForm()
     End Function
@@ -25,14 +57,22 @@ Public Module Ui
     Public Function Answer(ByVal act As Action, Optional ByVal reply As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim done As New HashSet(Of Form)
+        Dim err As Exception = Nothing
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
                                    If TypeOf f Is Form1 OrElse Not f.Visible OrElse done.Contains(f) Then Continue For
                                    done.Add(f)
-                                   seen.Add(f.Text & ":" & Texts(f))
-                                   If reply IsNot Nothing Then reply(f)
-                                   If f.Visible Then f.Close()
+                                   seen.Add(f.Text & ":" & Texts(f) & CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)))
+                                   Dim w As Form = f
+                                   w.BeginInvoke(Sub()
+                                                     Try
+                                                         If reply IsNot Nothing Then reply(w)
+                                                     Catch ex As Exception
+                                                         If err Is Nothing Then err = ex
+                                                     End Try
+                                                     If w.Visible Then w.Close()
+                                                 End Sub)
                                    Exit For
                                Next
                            End Sub
@@ -43,6 +83,7 @@ Public Module Ui
             t.Stop()
             t.Dispose()
         End Try
+        If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
         Return seen
     End Function
 
@@ -59,5 +100,44 @@ Public Module Ui
         Dim d As String = Path.Combine(Path.GetTempPath(), "cdmm_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(d)
         Return d
+    End Function
+End Module
+
+''' <summary>Typing into the controls of an open window, as a user does.</summary>
+Public Module Typing
+    ''' <summary>Types text into a grid cell and leaves it; False when the cell can't be edited.</summary>
+    Public Function TypeCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer, ByVal text As String) As Boolean
+        grid.CurrentCell = grid(col, row)
+        If Not grid.BeginEdit(True) Then Return False
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+        Return True
+    End Function
+
+    Public Function Ctl(ByVal f As Form, ByVal name As String) As Control
+        Return f.Controls.Find(name, True)(0)
+    End Function
+
+    Public Sub SetText(ByVal f As Form, ByVal name As String, ByVal text As String)
+        Ctl(f, name).Text = text
+    End Sub
+
+    Public Sub Press(ByVal f As Form, ByVal name As String)
+        CType(Ctl(f, name), Button).PerformClick()
+    End Sub
+End Module
+
+''' <summary>Commands of the main window that the tests start from.</summary>
+Public Module Commands
+    ''' <summary>Answers a question box with いいえ.</summary>
+    Public Sub AnswerNo(ByVal f As Form)
+        f.DialogResult = DialogResult.No
+    End Sub
+
+    ''' <summary>ファイル → 新規作成, dropping unsaved changes.</summary>
+    Public Function NewSection() As Form1
+        Dim f As Form1 = MainForm()
+        Answer(Sub() f.Mnu_New.PerformClick(), AddressOf AnswerNo)
+        Return f
     End Function
 End Module
