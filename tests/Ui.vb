@@ -141,3 +141,43 @@ Public Module Commands
         Return f
     End Function
 End Module
+
+''' <summary>Answers for the windows that the commands open.</summary>
+Public Module Answers
+    ''' <summary>A file dialog: the file name typed in, then 開く or 保存.</summary>
+    Public Function FileAnswer(ByVal name As String) As Action(Of Form)
+        Return Sub(f)
+                   If f.AcceptButton Is Nothing Then Exit Sub
+                   For Each c In AllControls(f)
+                       If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = name
+                   Next
+                   CType(f.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
+
+    Private Iterator Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        For Each k As Control In c.Controls
+            Yield k
+            For Each j In AllControls(k)
+                Yield j
+            Next
+        Next
+    End Function
+
+    ''' <summary>入力 → 矩形形状ブロックの追加, filled and OK.</summary>
+    Public Function AddRect(ByVal w As Double, ByVal h As Double, ByVal gx As Double, ByVal gy As Double) As List(Of String)
+        Return Answer(Sub() MainForm().Mnu_AddRect.PerformClick(), Sub(d) RectAnswer(d, w, h, gx, gy))
+    End Function
+
+    Public Sub RectAnswer(ByVal d As Form, ByVal w As Double, ByVal h As Double, ByVal gx As Double, ByVal gy As Double)
+        If Not TypeOf d Is Dialog3 Then Exit Sub
+        SetText(d, "Txt_0202", "20")
+        SetText(d, "Txt_0203", "18")
+        SetText(d, "Txt_0204", "10")
+        SetText(d, "Txt_0205", CStr(w))
+        SetText(d, "Txt_0206", CStr(h))
+        SetText(d, "Txt_0207", CStr(gx))
+        SetText(d, "Txt_0208", CStr(gy))
+        Press(d, "OK_Button")
+    End Sub
+End Module
