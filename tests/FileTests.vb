@@ -11,6 +11,14 @@ Public Class FileTests
         Return f
     End Function
 
+    ''' <summary>The entry of the recent files in the ファイル menu that opens name.</summary>
+    Private Function RecentItem(ByVal f As Form1, ByVal name As String) As ToolStripItem
+        For Each i As ToolStripItem In f.Mnu_File.DropDownItems
+            If Equals(i.Tag, name) Then Return i
+        Next
+        Return Nothing
+    End Function
+
     <Fact>
     Public Sub SaveAsAndOpen_BringTheSectionBack()
         OnUi(Sub()
@@ -38,10 +46,7 @@ Public Class FileTests
                  Answer(Sub() f.Mnu_SaveAs.PerformClick(), FileAnswer(name & ".MSJ"))
                  f = NewMainForm()
                  Assert.Equal(-1, cbdy.bl(0).a.Tp)
-                 Dim item As ToolStripItem = Nothing
-                 For Each i As ToolStripItem In f.Mnu_File.DropDownItems
-                     If Equals(i.Tag, name) Then item = i
-                 Next
+                 Dim item As ToolStripItem = RecentItem(f, name)
                  Assert.NotNull(item)
                  Answer(Sub() item.PerformClick(), AddressOf AnswerNo)
                  Assert.Equal(1, cbdy.bl(0).a.Tp)
@@ -75,10 +80,7 @@ Public Class FileTests
                  Dim seen = Answer(Sub() f.Mnu_Open.PerformClick(), FileAnswer(name & ".MSJ"))
                  Assert.Contains(seen, Function(s) s.Contains("条件ﾌｧｲﾙ(.MSJ)が読み込み出来ません。"))
                  File.Delete(name & ".MSJ")
-                 Dim item As ToolStripItem = Nothing
-                 For Each i As ToolStripItem In f.Mnu_File.DropDownItems
-                     If Equals(i.Tag, name) Then item = i
-                 Next
+                 Dim item As ToolStripItem = RecentItem(f, name)
                  seen = Answer(Sub() item.PerformClick(), AddressOf AnswerNo)
                  Assert.Contains(seen, Function(s) s.Contains("条件ﾌｧｲﾙ(.MSJ)が読み込み出来ません。"))
                  Assert.True(f.Visible)
