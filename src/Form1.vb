@@ -261,14 +261,18 @@ Public Class Form1
         Dim gx As Double = e.X / D_scl + x_min
         Dim gy As Double = y_max - e.Y / D_scl
         Dim s As String = "X=" & Format(gx, "0.000") & "  Y=" & Format(gy, "0.000")
-        key_sw = IIf(sel_kpt(gx, gy, 8 / D_scl, oldx, oldy, -1) = 1, 1, 0)
-        If key_sw = 1 Then s &= "  構成点(" & Format(oldx, "0.000") & ", " & Format(oldy, "0.000") & ")"
+        Dim k As Integer = IIf(sel_kpt(gx, gy, 8 / D_scl, oldx, oldy, -1) = 1, 1, 0)
+        If k = 1 Then s &= "  構成点(" & Format(oldx, "0.000") & ", " & Format(oldy, "0.000") & ")"
         For n = 0 To 1
             p = sel_spt(gx, gy, 8 / D_scl, n)
             If p >= 0 Then s &= "  土質境界" & (n + 1) & "-" & (p + 1)
         Next
         Lbl_Status.Text = s
-        pic_gm_Paint()
+        ' The picture changes only while a key point is marked, or when its mark goes.
+        If k = 1 Or key_sw = 1 Then
+            key_sw = k
+            pic_gm_Paint()
+        End If
     End Sub
 
     '----- 計算 -----
