@@ -8,6 +8,7 @@ Public Class Form1
     Private FileName As String = ""         '開いているﾌｧｲﾙ名（拡張子なし）
     Private Login As Boolean = False        'ハスプにログイン済み
     Private Const RecentMax As Integer = 4  '最近使ったﾌｧｲﾙの数
+    Private Const RecentReg As String = "Software\" & ThisApp & "\" & ThisKey  '最近使ったﾌｧｲﾙのレジストリキー
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CDMM_PATH = My.Application.Info.DirectoryPath
@@ -148,7 +149,7 @@ Public Class Form1
             If Mnu_File.DropDownItems(i).Tag IsNot Nothing Then Mnu_File.DropDownItems.RemoveAt(i)
         Next
         For i = 0 To RecentMax - 1
-            name = GetRegValue("Software\" & ThisApp & "\" & ThisKey, "File" & (i + 1))
+            name = GetRegValue(RecentReg, "File" & (i + 1))
             If name <> "" Then
                 Dim item As New ToolStripMenuItem("&" & (i + 1) & " " & name) With {.Tag = name}
                 AddHandler item.Click, AddressOf Mnu_Recent_Click
@@ -162,11 +163,11 @@ Public Class Form1
         Dim names As New List(Of String)
         names.Add(name)
         For i = 0 To RecentMax - 1
-            Dim s As String = GetRegValue("Software\" & ThisApp & "\" & ThisKey, "File" & (i + 1))
+            Dim s As String = GetRegValue(RecentReg, "File" & (i + 1))
             If s <> "" And s <> name Then names.Add(s)
         Next
         For i = 0 To Math.Min(names.Count, RecentMax) - 1
-            SetRegValue("Software\" & ThisApp & "\" & ThisKey, "File" & (i + 1), names(i))
+            SetRegValue(RecentReg, "File" & (i + 1), names(i))
         Next
         Call recent_list()
     End Sub

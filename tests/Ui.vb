@@ -88,11 +88,17 @@ Public Module Ui
     End Function
 
     Private Function Texts(ByVal c As Control) As String
-        Dim s As String = ""
+        Return String.Concat(AllControls(c).Select(Function(k) k.Text & "|"))
+    End Function
+
+    ''' <summary>The controls of c and of the controls it holds, each before those it holds.</summary>
+    Public Iterator Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
         For Each k As Control In c.Controls
-            s &= k.Text & "|" & Texts(k)
+            Yield k
+            For Each j In AllControls(k)
+                Yield j
+            Next
         Next
-        Return s
     End Function
 
     ''' <summary>A fresh folder for the files of one test.</summary>
@@ -153,15 +159,6 @@ Public Module Answers
                    Next
                    CType(f.AcceptButton, Button).PerformClick()
                End Sub
-    End Function
-
-    Private Iterator Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
-        For Each k As Control In c.Controls
-            Yield k
-            For Each j In AllControls(k)
-                Yield j
-            Next
-        Next
     End Function
 
     ''' <summary>入力 → 矩形形状ブロックの追加, filled and OK.</summary>
