@@ -1,5 +1,7 @@
 ''' <summary>The ファイル menu: new, open, save, recent files and the check for unsaved changes.</summary>
 Public Class FileTests
+    Implements IClassFixture(Of RecentFilesKept)
+
     Private Function MakeSection() As Form1
         Dim f As Form1 = NewSection()
         AddRect(4, 3, 1, -2)

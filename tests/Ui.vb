@@ -178,3 +178,25 @@ Public Module Answers
         Press(d, "OK_Button")
     End Sub
 End Module
+
+''' <summary>
+''' Keeps the user's recent files (the registry key that the program reads at start) while the
+''' tests that save and open through the menu write into it, and puts them back after them.
+''' </summary>
+Public Class RecentFilesKept
+    Implements IDisposable
+    Private Const App As String = "Software\" & ThisApp
+    Private Const Key As String = App & "\" & ThisKey
+    Private ReadOnly AppExisted As Boolean = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(App) IsNot Nothing
+    Private ReadOnly Existed As Boolean = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Key) IsNot Nothing
+    Private ReadOnly Names As String() = Enumerable.Range(1, 4).Select(Function(i) GetRegValue(Key, "File" & i)).ToArray()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(If(AppExisted, Key, App), False)
+        If Not Existed Then Return
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Key).Close()
+        For i As Integer = 0 To Names.Length - 1
+            If Names(i) IsNot Nothing Then SetRegValue(Key, "File" & (i + 1), Names(i))
+        Next
+    End Sub
+End Class
