@@ -183,6 +183,7 @@ L0:
         Dim st As String
 
         MsgBox("計算結果ﾌｧｲﾙ(CAL_ANZ.DAT)が読み込み出来ません。", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxSetForeground, "異常終了")
+        If sr IsNot Nothing Then sr.Close()
         Me.Close()
         Exit Sub
 
@@ -193,7 +194,7 @@ L0:
     ''' </summary>
     Public Sub kk_string(ByRef kk As String, ByVal r As Double, ByVal S As Double, ByRef sw As String)
 
-        kk = Space(11 - Len(Format(r, "####0.000"))) & Format(r, "####0.000")
+        kk = Space(Math.Max(0, 11 - Len(Format(r, "####0.000")))) & Format(r, "####0.000")
         If r < S Then
             kk = kk & " ＜ "
             sw = "○"
@@ -213,7 +214,7 @@ L0:
     ''' </summary>
     Public Sub kk_string2(ByRef kk As String, ByVal r As Double, ByVal S As Double, ByRef sw As String)
 
-        kk = Space(11 - Len(Format(r, "####0.000"))) & Format(r, "####0.000")
+        kk = Space(Math.Max(0, 11 - Len(Format(r, "####0.000")))) & Format(r, "####0.000")
         If r < S Then
             kk = kk & " ＜ "
             sw = "×"
@@ -230,7 +231,7 @@ L0:
     ''' </summary>
     Public Sub kk_string3(ByRef kk As String, ByVal r As Double, ByVal S As Double, ByRef sw As String)
 
-        kk = Space(11 - Len(Format(r, "####0.000"))) & Format(r, "####0.000")
+        kk = Space(Math.Max(0, 11 - Len(Format(r, "####0.000")))) & Format(r, "####0.000")
         If r <= S Then
             kk = kk & " ≦ "
             sw = "○"

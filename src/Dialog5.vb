@@ -297,6 +297,7 @@ Public Class Dialog5
 
             End If
         Next
+        b.Dispose() : font.Dispose()
 
         ' Drawing went into the bitmap behind Pic_001.Image, so the control must be refreshed to
         ' show it.

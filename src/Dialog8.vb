@@ -122,9 +122,9 @@ a68:
             ckjb.Dl = Val(AeC_GRID1.Rows(0).Cells(1).Value) - ckjb.d1 - ckjb.ds
         End If
 
-        ' Slots are filled in index order. Existing layer slots of type 6 or 7 are used first,
-        ' then free slots of type -1, which also raise ccnt.blk. kaishi keeps the scan moving
-        ' forward so no slot is written twice.
+        ' Slots are filled in index order: each row takes the next slot that is a layer slot of
+        ' type 6 or 7 or a free slot of type -1, which also raises ccnt.blk. kaishi keeps the
+        ' scan moving forward so no slot is written twice.
         kaishi = 0
         '各土層に対して
         For i = 0 To Me.AeC_GRID1.AEC_RowCount - 1
@@ -137,6 +137,7 @@ a68:
                     blk_sw = 1
                     Exit For
                 End If
+                If cbdy.bl(m).a.Tp = -1 Then Exit For
             Next m
             If body_no = -1 Then
                 For m = kaishi To 19

@@ -162,6 +162,7 @@ Public Class Dialog9
         Exit Sub
 L0:
         MsgBox("カスタムﾌｧｲﾙ(CDM_DAT.CST)が読み込み出来ません。", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxSetForeground, "異常終了")
+        If sr IsNot Nothing Then sr.Close()
     End Sub
 
     ''' <summary>

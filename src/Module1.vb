@@ -2697,9 +2697,11 @@ Module Module1
 
 NOJOKEN:
         MsgBox("条件ﾌｧｲﾙ(.MSJ)が読み込み出来ません。", vbMsgBoxSetForeground + vbCritical, "異常終了")
+        If sr1 IsNot Nothing Then sr1.Close()
         Exit Sub
 SHITAIERROR:
         MsgBox("壁体構成ﾌﾞﾛｯｸﾌｧｲﾙ(.MBJ)が読み込み出来ません。", vbMsgBoxSetForeground + vbCritical, "異常終了")
+        sr1.Close()
         Exit Sub
 
     End Sub
@@ -3799,7 +3801,7 @@ Header1Error:
             MsgBox("計算用条件ﾌｧｲﾙ(CDMMJKN)に書き込み出来ません。", vbExclamation)
         End If
         sw = -1
-        sr1.Close()
+        If sr1 IsNot Nothing Then sr1.Close()
         Exit Sub
 
 Header2Error:
@@ -3810,6 +3812,7 @@ Header2Error:
             MsgBox("計算用壁体構成ﾌﾞﾛｯｸﾌｧｲﾙ(CDMMBLK)に書き込み出来ません。", vbExclamation)
         End If
         sw = -1
+        sr1.Close()
         Exit Sub
     End Sub
 

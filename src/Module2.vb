@@ -410,12 +410,11 @@ Module Module2
             End If
         End If
 
-        P1.Dispose()
 endsub:
+        P1.Dispose()
     End Sub
     ''' <summary>
-    ''' Draws the block letter at the label point bx, by. Example: Blk_Name(No) = 27 gives "B". The
-    ''' apostrophe depends on No, not on Blk_Name.
+    ''' Draws the block letter at the label point bx, by. Example: Blk_Name(No) = 27 gives "B'".
     ''' </summary>
     Public Sub blkno_dsp(ByVal g As Graphics, ByVal No As Integer, ByVal sw As Integer)
         Dim t1 As String
@@ -424,7 +423,7 @@ endsub:
         If cbdy.bl(No).a.Tp < 0 Then Exit Sub
 
         t1 = Chr(65 + (Blk_Name(No) Mod 26))
-        If No > 25 Then t1 = t1 & "'"
+        If Blk_Name(No) > 25 Then t1 = t1 & "'"
 
         If cbdy.bl(No).a.Tp = 0 Or cbdy.bl(No).a.Tp = 1 Or cbdy.bl(No).a.Tp = 6 Or cbdy.bl(No).a.Tp = 7 Then
 
@@ -1649,16 +1648,18 @@ end_dan:
                 Dim i As Integer
                 Dim xx As Double = 0.0#
                 Dim yy As Double = 0.0#
-                ' Unset points are left out of the sum, but Np is still the divisor. Example:
-                ' points (0,0), (2,0), (2,2), (0,2) with Gx = Gy = 0 give (1, 1).
+                Dim c As Integer = 0
+                ' Unset points are left out of the sum and of the divisor. Example: points (0,0),
+                ' (2,0), (2,2), (0,2) with Gx = Gy = 0 give (1, 1).
                 For i = 0 To cbdy.bl(No).b.Np - 1
                     If Not (cbdy.bl(No).b.x(i) = 9999.0# Or cbdy.bl(No).b.y(i) = 9999.0#) Then
                         xx = xx + cbdy.bl(No).b.x(i) + cbdy.bl(No).b.Gx
                         yy = yy + cbdy.bl(No).b.y(i) + cbdy.bl(No).b.Gy
+                        c = c + 1
                     End If
                 Next i
-                cbdy.bl(No).b.bx = xx / cbdy.bl(No).b.Np
-                cbdy.bl(No).b.by = yy / cbdy.bl(No).b.Np
+                cbdy.bl(No).b.bx = xx / Math.Max(c, 1)
+                cbdy.bl(No).b.by = yy / Math.Max(c, 1)
             End If
 
         ElseIf cbdy.bl(No).a.Tp = 1 Or cbdy.bl(No).a.Tp = 7 Then
@@ -1713,6 +1714,7 @@ end_dan:
         For j = 0 To 1
             If j = 1 Then
                 b.Color = Color.Lime
+                pn.Dispose()
                 pn = New Pen(Color.Lime, 1)
             End If
             For i = 0 To csp.Np(j) - 1
@@ -1727,6 +1729,7 @@ end_dan:
                 g.DrawString(a, f, b, tx - 14, ty - 7)
             Next i
         Next j
+        pn.Dispose() : b.Dispose() : f.Dispose()
 
     End Sub
     ''' <summary>

@@ -242,6 +242,7 @@ Module Module3
             ReDim Swb(4) '漁礁設置の有無 /0:無/1:有
             ReDim Swc(4) 'qf係数
             ReDim Hd(4)  '橋台・橋脚の杭径[main番号]
+            ReDim Tt(4)  '設計杭径
             ReDim ll(4)  '橋台・橋脚の杭の長さ[main番号]
             ReDim Gh(4)  '橋梁桁下の有効上空間長[m]
             ReDim Gd(4)  '橋脚の部材呼び名[mm]/[main番号]

@@ -374,6 +374,7 @@ ERR_READ:
 
 ERR_NS:
         MsgBox("深層引き渡し用の計算結果ﾌｧｲﾙ(.SIN)が読み込み出来ません。重力式システムで再計算を行って下さい", MsgBoxStyle.Exclamation, "エラー")
+        rd_str.Close()
 
     End Sub
     Public Sub OpenDataFile_TJ3_BLK(ByRef rd_str As System.IO.StreamReader)

@@ -55,6 +55,7 @@ Module basOpeReg
             GetRegWORD = ioKey.GetValue(strName)
             ioKey.Close()
         Catch inException As System.Exception
+            If ioKey IsNot Nothing Then ioKey.Close()
             GetRegWORD = 0
         End Try
     End Function

@@ -37,17 +37,19 @@ Public Class CalcTests
         OnUi(Sub()
                  Dim f As Form1 = NewSection()
                  Dim anz As String = Path.Combine(CDMM_PATH, "CAL_ANZ.DAT")
-                 File.WriteAllLines(anz, Enumerable.Repeat("2,1", 16).ToArray())
+                 File.WriteAllLines(anz, {"123456789012,1"}.Concat(Enumerable.Repeat("2,1,0,1", 15)).ToArray())
                  Dim marks As New List(Of String)
-                 Answer(Sub() f.Mnu_Result.PerformClick(),
+                 Dim seen = Answer(Sub() f.Mnu_Result.PerformClick(),
                         Sub(d)
                             If Not TypeOf d Is Dialog11 Then Exit Sub
                             marks.Add(Ctl(d, "Lbl_0201").Text)
                             marks.Add(Ctl(d, "Lbl_0203").Text)
+                            marks.Add(Ctl(d, "Lbl_0101").Text.Substring(0, 16))
                         End Sub)
-                 Assert.Equal(New String() {"○", "×"}, marks.ToArray())
+                 Assert.Equal(New String() {"○", "×", "123456789012.000"}, marks.ToArray())
+                 Assert.DoesNotContain(seen, Function(s) s.Contains("計算結果ﾌｧｲﾙ(CAL_ANZ.DAT)が読み込み出来ません。"))
                  File.Delete(anz)
-                 Dim seen = Answer(Sub() f.Mnu_Result.PerformClick())
+                 seen = Answer(Sub() f.Mnu_Result.PerformClick())
                  Assert.Contains(seen, Function(s) s.Contains("計算結果ﾌｧｲﾙ(CAL_ANZ.DAT)が読み込み出来ません。"))
              End Sub)
     End Sub

@@ -22,7 +22,7 @@ Public Class FileTests
     End Function
 
     <Fact>
-    Public Sub SaveAsAndOpen_BringTheSectionBack()
+    Public Sub SaveAsAndOpen_BringTheSectionBack_AndAFileThatCannotBeWrittenGivesItsMessage()
         OnUi(Sub()
                  Dim name As String = Path.Combine(TempDir(), "SEC1")
                  Dim f As Form1 = MakeSection()
@@ -37,6 +37,11 @@ Public Class FileTests
                  Assert.Equal(1.5, cinf.wtl(2))
                  Assert.Equal(2, Tkjs)
                  Assert.Equal(10.0, Tkj(1).tihyo_x)
+                 Directory.CreateDirectory(name & "X.MSJ")
+                 Dim sw As Integer
+                 Dim seen = Answer(Sub() savefile(name & "X", 0, sw))
+                 Assert.Equal(-1, sw)
+                 Assert.Contains(seen, Function(s) s.Contains("条件ﾌｧｲﾙ(.MSJ)に書き込み出来ません。"))
              End Sub)
     End Sub
 

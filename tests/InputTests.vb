@@ -106,6 +106,21 @@ Public Class InputTests
                  Assert.True(cbdy.bl(1).a.Tp = 6 Or cbdy.bl(1).a.Tp = 7)
                  Assert.Equal(-1, cbdy.bl(2).a.Tp)
                  Assert.Equal(-12.0, ckjb.d1)
+                 ' A free slot only before the layer left, and one row more than layers.
+                 For m = 2 To 19 : cbdy.bl(m).a.Tp = 1 : Next
+                 cbdy.bl(0).a.Tp = -1
+                 Answer(Sub() f.Mnu_BodySoil.PerformClick(),
+                        Sub(d)
+                            If Not TypeOf d Is Dialog8 Then Exit Sub
+                            Dim g As AEC_GRID = CType(d, Dialog8).AeC_GRID1
+                            TypeCell(g, 1, 0, "下層")
+                            For c = 1 To 5
+                                TypeCell(g, 1, c, {"", "-9", "-9", "17", "8", "19"}(c))
+                            Next
+                            Press(d, "OK_Button")
+                        End Sub)
+                 Assert.True(cbdy.bl(0).a.Tp = 6 Or cbdy.bl(0).a.Tp = 7)
+                 Assert.Equal("下層", cbdy.bl(1).b.Nm)
              End Sub)
     End Sub
 
