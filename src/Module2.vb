@@ -371,12 +371,12 @@ Module Module2
 
         ElseIf cbdy.bl(No).a.Tp = 8 Then      'リンクブロック
             Dim Shno As Integer
-            Dim BдX, BдY, Bb As Double
+            Dim BdX, BdY, Bb As Double
 
             Shno = cbdy.bl(No).e.ShbNo       '基形ブロック番号
 
-            BдX = cbdy.bl(No).e.Gx                     '移動原体ﾌﾞﾛﾂｸ座標
-            BдY = cbdy.bl(No).e.Gy
+            BdX = cbdy.bl(No).e.Gx                     '移動原体ﾌﾞﾛﾂｸ座標
+            BdY = cbdy.bl(No).e.Gy
             Bb = Sh_Blk(Shno).Bb                       '基形ブロック幅
 
             ' Ps(i) and pe(i) are 1-based start and end indices into px, py for each of the nl
@@ -387,10 +387,10 @@ Module Module2
                     ' Int floors while Fix truncates, so off-screen negative coordinates here land
                     ' one pixel further out than in the other branches. Example: -2.5 gives -3
                     ' with Int and -2 with Fix.
-                    xs = Int((Sh_Blk(Shno).px(Sh_Blk(Shno).Ps(i)) + BдX - x_min) * D_scl)
-                    ys = Int((y_max - Sh_Blk(Shno).py(Sh_Blk(Shno).Ps(i)) - BдY) * D_scl)
-                    tx = Int((Sh_Blk(Shno).px(Sh_Blk(Shno).pe(i)) + BдX - x_min) * D_scl)
-                    ty = Int((y_max - Sh_Blk(Shno).py(Sh_Blk(Shno).pe(i)) - BдY) * D_scl)
+                    xs = Int((Sh_Blk(Shno).px(Sh_Blk(Shno).Ps(i)) + BdX - x_min) * D_scl)
+                    ys = Int((y_max - Sh_Blk(Shno).py(Sh_Blk(Shno).Ps(i)) - BdY) * D_scl)
+                    tx = Int((Sh_Blk(Shno).px(Sh_Blk(Shno).pe(i)) + BdX - x_min) * D_scl)
+                    ty = Int((y_max - Sh_Blk(Shno).py(Sh_Blk(Shno).pe(i)) - BdY) * D_scl)
 
                     g.DrawLine(P1, xs, ys, tx, ty)
 
@@ -399,10 +399,10 @@ Module Module2
             Else
                 For i = 1 To Sh_Blk(Shno).nl           '縦線の数
                     ' Mirrored about the width Bb, matching cal_blk_zahyo for RLSw other than 0.
-                    xs = Int((Bb - Sh_Blk(Shno).px(Sh_Blk(Shno).Ps(i)) + BдX - x_min) * D_scl)
-                    ys = Int((y_max - Sh_Blk(Shno).py(Sh_Blk(Shno).Ps(i)) - BдY) * D_scl)
-                    tx = Int((Bb - Sh_Blk(Shno).px(Sh_Blk(Shno).pe(i)) + BдX - x_min) * D_scl)
-                    ty = Int((y_max - Sh_Blk(Shno).py(Sh_Blk(Shno).pe(i)) - BдY) * D_scl)
+                    xs = Int((Bb - Sh_Blk(Shno).px(Sh_Blk(Shno).Ps(i)) + BdX - x_min) * D_scl)
+                    ys = Int((y_max - Sh_Blk(Shno).py(Sh_Blk(Shno).Ps(i)) - BdY) * D_scl)
+                    tx = Int((Bb - Sh_Blk(Shno).px(Sh_Blk(Shno).pe(i)) + BdX - x_min) * D_scl)
+                    ty = Int((y_max - Sh_Blk(Shno).py(Sh_Blk(Shno).pe(i)) - BdY) * D_scl)
 
                     g.DrawLine(P1, xs, ys, tx, ty)
 
