@@ -1,7 +1,7 @@
 Public Class Dialog5
     Public blk_sw As Integer
     Dim bmap As Bitmap
-    Dim bx, by As Double
+    Dim org_Gx, org_Gy As Double
 
     Public Sub New(ByVal Value As Integer)
 
@@ -17,18 +17,18 @@ Public Class Dialog5
     End Sub
     Private Sub OK_Button_Click(sender As System.Object, e As System.EventArgs) Handles OK_Button.Click
         Dim surePassFlag As Integer = 1
-        Dim [cstr] As String = ""
+        Dim mg As String = ""
 
         'データチェック
         With Me
             ' A weight fails only when Val reads it as zero, which includes blank or non-numeric
             ' text. Only the first failing field is reported.
             If System.Math.Abs(Val(.Txt_002.Text)) <= 0.0 Then
-                [cstr] = "飽和重量"
+                mg = "飽和重量"
             ElseIf System.Math.Abs(Val(.Txt_003.Text)) <= 0.0 Then
-                [cstr] = "湿潤重量"
+                mg = "湿潤重量"
             ElseIf System.Math.Abs(Val(.Txt_004.Text)) <= 0.0 Then
-                [cstr] = "水中重量"
+                mg = "水中重量"
             ElseIf pnts < 3 Then
                 surePassFlag = 2
             Else
@@ -37,7 +37,7 @@ Public Class Dialog5
         End With
 
         If surePassFlag = 1 Then
-            MessageBox.Show([cstr] & "の入力値に誤りがあります。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(mg & "の入力値に誤りがあります。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         ElseIf surePassFlag = 2 Then
             MessageBox.Show("ブロックの構成点は3点以上必要です。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -129,8 +129,8 @@ Public Class Dialog5
         Else
             ' For an existing block bx, by move by how far Gx, Gy changed since load, e.g. Gx
             ' 10.000 edited to 12.500 adds 2.5 to bx.
-            cbdy.bl(body_no).b.bx = cbdy.bl(body_no).b.bx + (cbdy.bl(body_no).b.Gx - bx)       '全体計算時の座標点（変更以前の座標点）
-            cbdy.bl(body_no).b.by = cbdy.bl(body_no).b.by + (cbdy.bl(body_no).b.Gy - by)
+            cbdy.bl(body_no).b.bx = cbdy.bl(body_no).b.bx + (cbdy.bl(body_no).b.Gx - org_Gx)       '全体計算時の座標点（変更以前の座標点）
+            cbdy.bl(body_no).b.by = cbdy.bl(body_no).b.by + (cbdy.bl(body_no).b.Gy - org_Gy)
         End If
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -235,8 +235,8 @@ Public Class Dialog5
 
         ' Captured after Load so OK can measure the change; read for new blocks too but used only
         ' when blk_sw is not 0.
-        bx = cbdy.bl(body_no).b.Gx
-        by = cbdy.bl(body_no).b.Gy
+        org_Gx = cbdy.bl(body_no).b.Gx
+        org_Gy = cbdy.bl(body_no).b.Gy
 
     End Sub
 
@@ -281,7 +281,7 @@ Public Class Dialog5
             num = Format(i, "##0")
             ' Segment start i-1 is labelled i, so labels are 1-based; the closing segment labels
             ' the last point. Fewer than 2 points draw nothing.
-            g.DrawString(num, font, b, CSng(x1 - 14), CSng(y1 - 7))
+            g.DrawString(num, font, b, x1 - 14, y1 - 7)
 
             If i = pnts - 1 Then
                 '最初と最後の点を線で結ぶ
@@ -293,7 +293,7 @@ Public Class Dialog5
 
                 '点の座標番号を表示
                 num = Format(i + 1, "##0")
-                g.DrawString(num, font, b, CSng(x1 - 14), CSng(y1 - 7))
+                g.DrawString(num, font, b, x1 - 14, y1 - 7)
 
             End If
         Next
@@ -311,23 +311,21 @@ Public Class Dialog5
         ysize = 520
         xsize = 420
 
-        pdxmin = pnt(0).x
         pdxmax = pnt(0).x
-        pdymin = pnt(0).y
+        pdxmin = pnt(0).x
         pdymax = pnt(0).y
+        pdymin = pnt(0).y
         For i As Integer = 1 To pnts - 1
-            ' pdxmin collects the largest x and pdxmax the smallest, likewise for y, so xz and yz
-            ' are the extents.
-            If pdxmin < pnt(i).x Then pdxmin = pnt(i).x
-            If pdxmax > pnt(i).x Then pdxmax = pnt(i).x
-            If pdymin < pnt(i).y Then pdymin = pnt(i).y
-            If pdymax > pnt(i).y Then pdymax = pnt(i).y
+            If pdxmax < pnt(i).x Then pdxmax = pnt(i).x
+            If pdxmin > pnt(i).x Then pdxmin = pnt(i).x
+            If pdymax < pnt(i).y Then pdymax = pnt(i).y
+            If pdymin > pnt(i).y Then pdymin = pnt(i).y
         Next
 
-        xz = pdxmin - pdxmax
-        yz = pdymin - pdymax
-        px = pdxmax + xz / 2.0#
-        py = pdymax + yz / 2.0#
+        xz = pdxmax - pdxmin
+        yz = pdymax - pdymin
+        px = pdxmin + xz / 2.0#
+        py = pdymin + yz / 2.0#
 
 
         ' A zero extent (one point, or all points on one vertical or horizontal line) becomes 1 to
@@ -349,12 +347,12 @@ Public Class Dialog5
         ' px, py become the model coordinates of the picture's bottom-left corner, centring the
         ' outline. Example: x 0 to 10, y 0 to 5 gives scl 33.6, px -1.25, py about -5.24, so x 0
         ' and 10 draw at 42 and 378.
-        pdxmax = px - (xsize / 2.0#) / scl
-        pdymax = py - (ysize / 2.0#) / scl
-        pdxmin = px + (xsize / 2.0#) / scl
-        pdymin = py + (ysize / 2.0#) / scl
-        px = pdxmax
-        py = pdymax
+        pdxmin = px - (xsize / 2.0#) / scl
+        pdymin = py - (ysize / 2.0#) / scl
+        pdxmax = px + (xsize / 2.0#) / scl
+        pdymax = py + (ysize / 2.0#) / scl
+        px = pdxmin
+        py = pdymin
 
     End Sub
 
@@ -426,7 +424,6 @@ Public Class Dialog5
     ''' </summary>
     Function funAtn2(x As Double, y As Double) As Double
         'arctan(y/x)
-        Const Pi = 3.14159265358979
         Dim Angle As Double
 
         If Math.Abs(x) <= 0.001 And Math.Abs(y) <= 0.001 Then
@@ -438,19 +435,19 @@ Public Class Dialog5
             Angle = Math.Atan(y / x)
             If x < 0.0 Then
                 If Angle <= 0.0 Then
-                    Angle = Angle + Pi
+                    Angle = Angle + PAI
                 Else
-                    Angle = Angle - Pi
+                    Angle = Angle - PAI
                 End If
             End If
         Else
             Angle = Math.Atan(x / y)
-            Angle = Pi / 2.0 - Angle
+            Angle = PAI / 2.0 - Angle
             If y < 0.0 Then
                 If Angle <= 0.0 Then
-                    Angle = Angle + Pi
+                    Angle = Angle + PAI
                 Else
-                    Angle = Angle - Pi
+                    Angle = Angle - PAI
                 End If
             End If
         End If
