@@ -65,11 +65,11 @@ Public Class Dialog8
         ' since that would give the previous layer zero thickness; one side alone may stay equal.
         For i = 0 To Me.AeC_GRID1.AEC_RowCount - 1 ' 行数
             br = 1
-            If Val(Me.AeC_GRID1.Rows(i).Cells(3).Value) <= 0 Then GoTo a68
-            If Val(Me.AeC_GRID1.Rows(i).Cells(4).Value) <= 0 Then GoTo a68
-            If Val(Me.AeC_GRID1.Rows(i).Cells(5).Value) <= 0 Then GoTo a68
+            If Val(Me.AeC_GRID1.Rows(i).Cells(3).Value) <= 0 Then GoTo wt_check
+            If Val(Me.AeC_GRID1.Rows(i).Cells(4).Value) <= 0 Then GoTo wt_check
+            If Val(Me.AeC_GRID1.Rows(i).Cells(5).Value) <= 0 Then GoTo wt_check
             br = 0
-a68:
+wt_check:
             If br = 1 Then
                 MessageBox.Show("単位体積重量の入力値に誤りがあります。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -568,34 +568,32 @@ a68:
     ''' -100.
     ''' </summary>
     Public Function funAtn2(x As Double, y As Double) As Double
-        Dim inf1 As Double
-        Dim inf2 As Double
-        inf1 = 3.14159265358979
+        Dim Angle As Double
         If Math.Abs(x) <= 0.001 And Math.Abs(y) <= 0.001 Then
             System.Windows.Forms.MessageBox.Show("in Function funAtn2 データが不正か座標が近すぎます。", "エラー", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
             funAtn2 = -100
         Else
             If Math.Abs(x) >= Math.Abs(y) Then
-                inf2 = Math.Atan(y / x)
+                Angle = Math.Atan(y / x)
                 If (x < 0) Then
-                    If (inf2 <= 0) Then
-                        inf2 = inf2 + inf1
+                    If (Angle <= 0) Then
+                        Angle = Angle + PAI
                     Else
-                        inf2 = inf2 - inf1
+                        Angle = Angle - PAI
                     End If
                 End If
             Else
-                inf2 = Math.Atan(x / y)
-                inf2 = 1.570796326794895 - inf2
+                Angle = Math.Atan(x / y)
+                Angle = PAI / 2 - Angle
                 If y < 0 Then
-                    If inf2 <= 0 Then
-                        inf2 = inf2 + inf1
+                    If Angle <= 0 Then
+                        Angle = Angle + PAI
                     Else
-                        inf2 = inf2 - inf1
+                        Angle = Angle - PAI
                     End If
                 End If
             End If
-            funAtn2 = inf2
+            funAtn2 = Angle
         End If
     End Function
 
