@@ -76,8 +76,8 @@ Public Class Dialog2
             cthk.suityuu(i) = 0
         Next
         For i = 0 To Jkjs - 1
-            cjsk.xmin(i) = Jkj(i).hani_x
-            cjsk.xmax(i) = Jkj(i).hani_y
+            cjsk.xmin(i) = Jkj(i).xmin
+            cjsk.xmax(i) = Jkj(i).xmax
             cjsk.jyouji(i) = Jkj(i).jyouji
             cjsk.jisinji(i) = Jkj(i).jisinji
         Next
@@ -395,8 +395,8 @@ Public Class Dialog2
         i = 0
         For j = 0 To 4
             Jkj(j).No = 0
-            Jkj(j).hani_x = 0
-            Jkj(j).hani_y = 0
+            Jkj(j).xmin = 0
+            Jkj(j).xmax = 0
             Jkj(j).jyouji = 0
             Jkj(j).jisinji = 0
         Next
@@ -405,8 +405,8 @@ Public Class Dialog2
         For j = 0 To 4
             If cjsk.jyouji(j) > 0 Or cjsk.jisinji(j) > 0 Then
                 Jkj(i).No = i + 1
-                Jkj(i).hani_x = cjsk.xmin(j)
-                Jkj(i).hani_y = cjsk.xmax(j)
+                Jkj(i).xmin = cjsk.xmin(j)
+                Jkj(i).xmax = cjsk.xmax(j)
                 Jkj(i).jyouji = cjsk.jyouji(j)
                 Jkj(i).jisinji = cjsk.jisinji(j)
                 i += 1
@@ -415,8 +415,8 @@ Public Class Dialog2
         Jkjs = i
         For i = 0 To Jkjs - 1
             GardeNia_GRID3.Rows(i).HeaderCell.Value = CStr(i + 1)
-            GardeNia_GRID3.Rows(i).Cells(0).Value = Format(Jkj(i).hani_x, "###0.000")
-            GardeNia_GRID3.Rows(i).Cells(1).Value = Format(Jkj(i).hani_y, "###0.000")
+            GardeNia_GRID3.Rows(i).Cells(0).Value = Format(Jkj(i).xmin, "###0.000")
+            GardeNia_GRID3.Rows(i).Cells(1).Value = Format(Jkj(i).xmax, "###0.000")
             GardeNia_GRID3.Rows(i).Cells(2).Value = Format(Jkj(i).jyouji, "###0.000")
             GardeNia_GRID3.Rows(i).Cells(3).Value = Format(Jkj(i).jisinji, "###0.000")
         Next
@@ -441,14 +441,10 @@ Public Class Dialog2
 
     End Sub
 
-    ''' <summary>
-    ''' hani_x and hani_y hold the Xmin and Xmax of a load range, as OK copies them to cjsk.xmin and
-    ''' cjsk.xmax.
-    ''' </summary>
     Public Structure jyousai
         Dim No As Integer
-        Dim hani_x As Double
-        Dim hani_y As Double
+        Dim xmin As Double
+        Dim xmax As Double
         Dim jyouji As Double
         Dim jisinji As Double
     End Structure
@@ -619,8 +615,8 @@ Public Class Dialog2
             Next
             Jkjs = rowcount_z
             For i = 0 To Jkjs - 1
-                Jkj(i).hani_x = Val(GardeNia_GRID3.Rows(i).Cells(0).Value)
-                Jkj(i).hani_y = Val(GardeNia_GRID3.Rows(i).Cells(1).Value)
+                Jkj(i).xmin = Val(GardeNia_GRID3.Rows(i).Cells(0).Value)
+                Jkj(i).xmax = Val(GardeNia_GRID3.Rows(i).Cells(1).Value)
                 Jkj(i).jyouji = Val(GardeNia_GRID3.Rows(i).Cells(2).Value)
                 Jkj(i).jisinji = Val(GardeNia_GRID3.Rows(i).Cells(3).Value)
             Next
