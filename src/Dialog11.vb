@@ -14,9 +14,8 @@ Public Class Dialog11
         Dim sr As System.IO.StreamReader
         Dim dd As String = ""
         Dim sw As String = ""
-        Dim MX As Double
-        Dim MYv As Double
-        Dim r1 As Long
+        Dim r As Double
+        Dim S As Double
         Dim ss() As String
 
         ' The result file is opened by a bare name, so the current directory must be set first.
@@ -30,137 +29,137 @@ Public Class Dialog11
 
         ss = sr.ReadLine().Split(","c)
         ' Val returns 0 for text that is not a number.
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
-        kk_string2(dd, MX, MYv, sw)
+        r = Val(ss(0))
+        S = Val(ss(1))
+        kk_string2(dd, r, S, sw)
         Lbl_0101.Text = dd
         Lbl_0201.Text = sw
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
-        kk_string2(dd, MX, MYv, sw)
+        r = Val(ss(0))
+        S = Val(ss(1))
+        kk_string2(dd, r, S, sw)
         Lbl_0102.Text = dd
         Lbl_0202.Text = sw
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
-        kk_string(dd, MX, MYv, sw)
+        r = Val(ss(0))
+        S = Val(ss(1))
+        kk_string(dd, r, S, sw)
         Lbl_0103.Text = dd
         Lbl_0203.Text = sw
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
+        r = Val(ss(0))
+        S = Val(ss(1))
         ' Records 4 to 7 are read even when their row is not shown, so that every later record is
         ' still read from its own line.
         If cinf.Tp <> 2 Then
-            kk_string(dd, MX, MYv, sw)
+            kk_string(dd, r, S, sw)
             Lbl_0104.Text = dd
             Lbl_0204.Text = sw
         End If
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
+        r = Val(ss(0))
+        S = Val(ss(1))
         If cinf.Tp <> 2 Then
-            kk_string(dd, MX, MYv, sw)
+            kk_string(dd, r, S, sw)
             Lbl_0105.Text = dd
             Lbl_0205.Text = sw
         End If
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
+        r = Val(ss(0))
+        S = Val(ss(1))
         If cinf.Tp = 1 Then
-            kk_string(dd, MX, MYv, sw)
+            kk_string(dd, r, S, sw)
             Lbl_0106.Text = dd
             Lbl_0206.Text = sw
         End If
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
+        r = Val(ss(0))
         ' In this record the limit is taken from the fourth field, not the second.
-        MYv = Val(ss(3))
+        S = Val(ss(3))
         If cinf.Tp = 1 Then
-            kk_string2(dd, MX, MYv, sw)
+            kk_string2(dd, r, S, sw)
             Lbl_0107.Text = dd
             Lbl_0207.Text = sw
         End If
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
+        r = Val(ss(0))
+        S = Val(ss(1))
         ' For type 2, this record replaces the fourth row, which was left empty above.
         If cinf.Tp = 2 Then
-            kk_string3(dd, MX, MYv, sw)
+            kk_string3(dd, r, S, sw)
             Lbl_0104.Text = dd
             Lbl_0204.Text = sw
         End If
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
-        kk_string2(dd, MX, MYv, sw)
+        r = Val(ss(0))
+        S = Val(ss(1))
+        kk_string2(dd, r, S, sw)
         Lbl_0301.Text = dd
         Lbl_0401.Text = sw
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
-        kk_string2(dd, MX, MYv, sw)
+        r = Val(ss(0))
+        S = Val(ss(1))
+        kk_string2(dd, r, S, sw)
         Lbl_0302.Text = dd
         Lbl_0402.Text = sw
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
-        kk_string(dd, MX, MYv, sw)
+        r = Val(ss(0))
+        S = Val(ss(1))
+        kk_string(dd, r, S, sw)
         Lbl_0303.Text = dd
         Lbl_0403.Text = sw
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
+        r = Val(ss(0))
+        S = Val(ss(1))
         If cinf.Tp <> 2 Then
-            kk_string(dd, MX, MYv, sw)
+            kk_string(dd, r, S, sw)
             Lbl_0304.Text = dd
             Lbl_0404.Text = sw
         End If
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
+        r = Val(ss(0))
+        S = Val(ss(1))
         If cinf.Tp <> 2 Then
-            kk_string(dd, MX, MYv, sw)
+            kk_string(dd, r, S, sw)
             Lbl_0305.Text = dd
             Lbl_0405.Text = sw
         End If
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
+        r = Val(ss(0))
+        S = Val(ss(1))
         If cinf.Tp = 1 Then
-            kk_string(dd, MX, MYv, sw)
+            kk_string(dd, r, S, sw)
             Lbl_0306.Text = dd
             Lbl_0406.Text = sw
         End If
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(3))
+        r = Val(ss(0))
+        S = Val(ss(3))
         If cinf.Tp = 1 Then
-            kk_string2(dd, MX, MYv, sw)
+            kk_string2(dd, r, S, sw)
             Lbl_0307.Text = dd
             Lbl_0407.Text = sw
         End If
 
         ss = sr.ReadLine().Split(","c)
-        MX = Val(ss(0))
-        MYv = Val(ss(1))
+        r = Val(ss(0))
+        S = Val(ss(1))
         If cinf.Tp = 2 Then
-            kk_string3(dd, MX, MYv, sw)
+            kk_string3(dd, r, S, sw)
             Lbl_0304.Text = dd
             Lbl_0404.Text = sw
         End If
@@ -180,8 +179,6 @@ Public Class Dialog11
         Exit Sub
 
 L0:
-        Dim st As String
-
         MsgBox("計算結果ﾌｧｲﾙ(CAL_ANZ.DAT)が読み込み出来ません。", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxSetForeground, "異常終了")
         If sr IsNot Nothing Then sr.Close()
         Me.Close()

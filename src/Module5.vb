@@ -123,7 +123,6 @@ Module Module5
         Dim D_sw As Integer
         D_sw = Val(Cstr_wk1(5))
         Dim k1 As Integer, k2 As Integer
-        Dim Ca As String
         Dim jj1 As Integer, jj2 As Integer, jj3 As Integer
         If D_sw = 1 Then
             For k1 = 0 To 3
