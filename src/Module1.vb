@@ -2826,20 +2826,20 @@ SHITAIERROR:
         Dim p As Double
 
 
-        mmin = -9999.999
-        mmax = 9999.999
+        mmax = -9999.999
+        mmin = 9999.999
         For m = 0 To 19
             If cbdy.bl(m).a.Tp = 6 Then
                 For k = 0 To cbdy.bl(m).b.Np - 1
                     p = cbdy.bl(m).b.y(k) + cbdy.bl(m).b.Gy
-                    If p > mmin Then mmin = p
-                    If p < mmax Then mmax = p
+                    If p > mmax Then mmax = p
+                    If p < mmin Then mmin = p
                 Next
             ElseIf cbdy.bl(m).a.Tp = 7 Then
                 p = cbdy.bl(m).b.y(0) + cbdy.bl(m).b.Gy
-                If p > mmin Then mmin = p
+                If p > mmax Then mmax = p
                 p = cbdy.bl(m).b.Gy
-                If p < mmax Then mmax = p
+                If p < mmin Then mmin = p
             End If
         Next
 
